@@ -43,7 +43,7 @@ Public Class Form1
             Dim index As Integer
             Dim temp_string As String = ""
             Dim iv As String = "BRAILLE-1"
-            Dim pass As String = "CHANGE_ME_PASSPHRASE"
+            Dim pass As String = "@1B2c3D4e5F6g7H8"
             Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(iv, pass)
             ss = enc1.Decrypt(ss) 'Decrypt here ss
 
@@ -153,7 +153,7 @@ Public Class Form1
                 out += ss
                 Dim curPage As String = ""
                 Dim iv As String = "BRAILLE-1"
-                Dim pass As String = "CHANGE_ME_PASSPHRASE"
+                Dim pass As String = "@1B2c3D4e5F6g7H8"
                 Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(iv, pass)
                 out = enc1.Encrypt(out) 'Input string
                 ExtractMol.SaveTextToFile(out, filename, "") 'Save encrypt pbf
