@@ -1,0 +1,3 @@
+Public Class frmInfo
+
+End Class
