@@ -76,6 +76,7 @@ Module FontMol
                 BX.m32 = True
             Case "-"c
                 BX.m31 = True
+                BX.m32 = True
             Case "."c
                 BX.m12 = True
                 BX.m32 = True
