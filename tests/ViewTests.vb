@@ -11,11 +11,13 @@ Public Class ViewTests
     End Function
 
     Private Shared Function Dark(ByVal b As Bitmap, ByVal r As Rectangle) As Integer
+        Dim count As Integer = 0
         For x As Integer = r.Left To r.Right - 1
             For y As Integer = r.Top To r.Bottom - 1
-                If b.GetPixel(x, y).R < 128 Then Dark += 1
+                If b.GetPixel(x, y).R < 128 Then count += 1
             Next
         Next
+        Return count
     End Function
 
     <Fact>
