@@ -49,8 +49,9 @@ Public Class ViewTests
     Sub ViewModesZoomPagesAndCloseActOnTheOpenBook()
         Dim f As New PrintBraille.Form1
         f.Show()
-        Dim info As String = OpenInForm1(f, TempFile("book.brf", "AB-'" & vbCrLf & "C" & vbCrLf & FF & "D" & vbCrLf & FF & "E" & vbCrLf & FF))
+        Dim info As String = OpenInForm1(f, TempFile("book.brf", "AB" & vbCrLf & "-'C" & vbCrLf & FF & "D" & vbCrLf & FF & "E" & vbCrLf & FF))
         Assert.Contains("Total number of page: 3" & vbCrLf & "Editing protection: No", info)
+        Assert.Equal(3 * f.trbSize.Value, f.pImage.Width)
 
         Dim views As New List(Of Byte())
         For Each item As ToolStripMenuItem In {f.SimBrailleCtrlSToolStripMenuItem, f.NormalToolStripMenuItem, f.BrialleToolStripMenuItem}

@@ -174,7 +174,7 @@ Public Class Form1
             Return Nothing
         End If
         Dim page As String = ss(num - 1)
-        Dim lines() As String = page.Split(vbCrLf)
+        Dim lines() As String = page.Split(New String() {vbCrLf}, StringSplitOptions.None)
         Dim charheight As Integer = charwidth * FontRatio
         Dim maxstring As Integer = 0
         For i = 0 To lines.Length - 1 Step 1
@@ -231,7 +231,7 @@ Public Class Form1
         If s Is Nothing Then
             Return 0
         End If
-        Dim line() As String = s(pageNum - 1).Split(vbCrLf)
+        Dim line() As String = s(pageNum - 1).Split(New String() {vbCrLf}, StringSplitOptions.None)
         Dim width As Integer = 0
         For i = 0 To line.Length - 1 Step 1
             If width < line(i).Length Then
@@ -245,7 +245,7 @@ Public Class Form1
         If s Is Nothing Then
             Return 0
         End If
-        Dim line() As String = s(pageNum - 1).Split(vbCrLf)
+        Dim line() As String = s(pageNum - 1).Split(New String() {vbCrLf}, StringSplitOptions.None)
         Return line.Length
     End Function
 
