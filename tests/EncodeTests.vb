@@ -62,15 +62,11 @@ Public Class EncodeTests
     <Fact>
     Sub ExportWarnsOnAnEmptyFieldOrALimitThatIsNoWholeNumber()
         For Each limit As String In {" ", "two"}
-            Dim warned As Boolean = False
             Dim f As EncodeBraille.frmEncode = FilledForm(limit)
-            WhenShown("Warning", Sub(d)
-                                     warned = True
-                                     d.Close()
-                                 End Sub)
+            Dim warning As Timer = WhenShown("Warning", Sub(d) d.Close())
             Dim save As Timer = WhenShown("Save As", Sub(d) d.Close())
             f.comExport.PerformClick()
-            Assert.True(warned, limit)
+            Assert.False(warning.Enabled, limit)
             Assert.True(save.Enabled, limit)
             save.Stop()
             f.Close()

@@ -43,16 +43,11 @@ Public Class PrintTests
         f.curPrint = 2
         f.maxPrint = 2
         f.PrintToolStripMenuItem.Enabled = True
-        Dim refused As Boolean = False
-        WhenShown("Error", Sub(d)
-                               refused = True
-                               d.Close()
-                           End Sub)
+        Dim refusal As Timer = WhenShown("Error", Sub(d) d.Close())
         Dim dialog As Timer = WhenShown("Emboss", Sub(d) d.Close())
         f.PrintToolStripMenuItem.PerformClick()
-        Assert.True(refused)
+        Assert.False(refusal.Enabled)
         Assert.True(dialog.Enabled)
-        dialog.Stop()
     End Sub
 
     <Fact>
@@ -68,19 +63,15 @@ Public Class PrintTests
         Dim d As New PrintBraille.frmPrintSelect
         d.setMaxPage(3)
         d.nudCopy.Text = "two"
-        Dim message As Boolean = False
         Dim stayed As Boolean = False
-        WhenShown("Error", Sub(m)
-                               message = True
-                               m.Close()
-                           End Sub)
+        Dim message As Timer = WhenShown("Error", Sub(m) m.Close())
         WhenShown("Emboss", Sub(e)
                                 d.comOK.PerformClick()
                                 stayed = d.Visible
                                 d.comCancel.PerformClick()
                             End Sub)
         d.ShowDialog()
-        Assert.True(message)
+        Assert.False(message.Enabled)
         Assert.True(stayed)
         Assert.False(d.isOK())
     End Sub
