@@ -51,10 +51,13 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Sub AllPagesSendsTheWholeTextAndATrailingFormFeedGivesAnEmptyLastPage()
+    Sub AllPagesSendsTheWholeTextEachCopyApartAndATrailingFormFeedGivesAnEmptyLastPage()
         Dim d As New PrintBraille.frmPrintSelect
         d.setMaxPage(4)
         Assert.Equal(Pages, PrintBraille.ExtractMol.ExtractString(Pages, d))
+        Dim unended As String = "P1" & vbCrLf & FF & "P2"
+        d.nudCopy.Text = "2"
+        Assert.Equal(unended & FF & unended, PrintBraille.ExtractMol.ExtractString(unended, d))
         Assert.Equal(New String() {"P1" & vbCrLf, "P2" & vbCrLf, "P3" & vbCrLf, ""}, PrintBraille.ExtractMol.DividePage(Pages))
     End Sub
 

@@ -29,6 +29,8 @@ Module ExtractMol
 
         Dim Copy As Integer = Integer.Parse(PrintSelectForm.nudCopy.Text)
         Dim SingleCopy As String = Result
+        ' Copies are kept apart by a form feed, so one copy's last page never runs into the next.
+        If Not SingleCopy.EndsWith(Chr(12)) Then SingleCopy = Chr(12) & SingleCopy
 
         ' A Copy value of 0 or 1 leaves one copy, and 3 yields three.
         For i = 2 To Copy
