@@ -24,7 +24,7 @@ Module EncodeMol
     End Function
 
     Function readTextFile(ByVal filename As String) As String
-        Dim objReader As StreamReader
+        Dim objReader As StreamReader = Nothing
         readTextFile = ""
         Try
             objReader = File.OpenText(filename)
@@ -34,6 +34,8 @@ Module EncodeMol
             ' Any read failure, including a missing file, becomes this one message, and the
             ' original exception is not attached.
             Throw New Exception("Cannot Read TextFile")
+        Finally
+            If objReader IsNot Nothing Then objReader.Dispose()
         End Try
 
     End Function
@@ -41,9 +43,10 @@ Module EncodeMol
     Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Try
-            Dim objReader As New StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            Using objReader As New StreamWriter(FullPath)
+                objReader.Write(strData)
+                objReader.Close()
+            End Using
             bAns = True
         Catch ex As Exception
             Throw New Exception("Cannot Save File")

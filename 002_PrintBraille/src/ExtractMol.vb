@@ -70,7 +70,7 @@ Module ExtractMol
                                     Optional ByVal ErrInfo As String = "") As Boolean
 
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter
+        Dim objReader As StreamWriter = Nothing
 
         Try
 
@@ -84,6 +84,8 @@ Module ExtractMol
         Catch Ex As Exception
             ' Every failure surfaces as this exception, so the function never returns False.
             Throw New Exception("Cannot Save File")
+        Finally
+            If objReader IsNot Nothing Then objReader.Dispose()
         End Try
 
         Return bAns

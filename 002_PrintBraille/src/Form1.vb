@@ -14,7 +14,7 @@ Public Class Form1
     Public dragStartX As Single
     Public dragStartY As Single
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
-        Dim infile As StreamReader
+        Dim infile As StreamReader = Nothing
         Dim filetype() As String
         Dim type As String
         dlgOpenFile.Filter = _
@@ -33,6 +33,8 @@ Public Class Form1
         Catch ex As Exception
             MsgBox("Error reading", , "Error")
             Exit Sub
+        Finally
+            If infile IsNot Nothing Then infile.Dispose()
         End Try
 
 
