@@ -310,6 +310,8 @@ Module FontMol
 
 
         G.Flush()
+        G.Dispose()
+        FNT.Dispose()
 
         Dim Bx As New Bitmap(w, h)
         Dim Gx As Graphics = Graphics.FromImage(Bx)
@@ -317,6 +319,8 @@ Module FontMol
 
         Gx.DrawImage(B0, CSng(w * 0.1), CSng(h * 0.1))
         Gx.Flush()
+        Gx.Dispose()
+        B0.Dispose()
         Return Bx
 
 
@@ -431,6 +435,7 @@ Module FontMol
 
 
         G.Flush()
+        G.Dispose()
 
         ' Drawing B0 shifted by 10% into a bitmap of the same size crops the right and bottom 10%
         ' of B0. With w=100 and h=150 the dots end at x 82 and y 137, so the pattern still fits.
@@ -442,6 +447,8 @@ Module FontMol
 
 
         Gx.Flush()
+        Gx.Dispose()
+        B0.Dispose()
         Return BR
     End Function
 
