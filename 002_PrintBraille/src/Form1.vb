@@ -168,6 +168,7 @@ Public Class Form1
     End Sub
 
     Sub updateChangePageBitmap()
+        If pImage IsNot Nothing Then pImage.Dispose()
         pImage = genPageBitmap(sx, nudPage.Value, trbSize.Value)
     End Sub
 
@@ -197,13 +198,19 @@ Public Class Form1
                 If BrialleToolStripMenuItem.Checked = True Then
                     Dim bc(0) As FontMol.BChar
                     bc(0) = FontMol.CharToBChar(line.Chars(i))
-                    g.DrawImage(FontMol.getCharBitmap(bc(0), charwidth, charheight, 0), i * charwidth, j * charheight)
+                    Using cell As Bitmap = FontMol.getCharBitmap(bc(0), charwidth, charheight, 0)
+                        g.DrawImage(cell, i * charwidth, j * charheight)
+                    End Using
                 ElseIf SimBrailleCtrlSToolStripMenuItem.Checked = True Then
                     Dim bc(0) As FontMol.BChar
                     bc(0) = FontMol.CharToBChar(line.Chars(i))
-                    g.DrawImage(FontMol.getCharBitmap(bc(0), charwidth, charheight, 1), i * charwidth, j * charheight)
+                    Using cell As Bitmap = FontMol.getCharBitmap(bc(0), charwidth, charheight, 1)
+                        g.DrawImage(cell, i * charwidth, j * charheight)
+                    End Using
                 Else
-                    g.DrawImage(FontMol.getCharNormal(line.Chars(i), charwidth, charheight), i * charwidth, j * charheight)
+                    Using cell As Bitmap = FontMol.getCharNormal(line.Chars(i), charwidth, charheight)
+                        g.DrawImage(cell, i * charwidth, j * charheight)
+                    End Using
                 End If
             Next
             g.DrawLine(Pens.Gray, 0, j * charheight, maxstring * charwidth, j * charheight)
@@ -214,6 +221,7 @@ Public Class Form1
             Next
             g.DrawLine(Pens.Gray, 0, j * charheight, maxstring * charwidth, j * charheight)
         Next
+        g.Dispose()
         Return fimg
     End Function
 
@@ -326,7 +334,9 @@ Public Class Form1
         If StartY <= 0 Then StartY = 0
 
         Dim img As Bitmap = CropImage(pImage, hscPage.Value * trbSize.Value, vscPage.Value * trbSize.Value * FontRatio, picShow.Width, picShow.Height)
+        Dim shown As Image = picShow.Image
         picShow.Image = img
+        If shown IsNot Nothing Then shown.Dispose()
     End Sub
 
     Private Sub hscPage_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hscPage.ValueChanged
