@@ -147,7 +147,7 @@ Public Class Form1
                 curPrint = curPrint + 1
                 'Add Info Here
                 Dim out As String = "<HEADER>" & vbCrLf
-                out += sinfo
+                out += sinfo.Substring(vbCrLf.Length) 'without the line break put before it on open
                 out += "</HEADER>" & vbCrLf
                 'Add Limit Here
                 out += "<LIMIT>" + curPrint.ToString + "," + maxPrint.ToString + "</LIMIT>" & vbCrLf
