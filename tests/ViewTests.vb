@@ -90,6 +90,7 @@ Public Class ViewTests
         Next
         Assert.Equal(1D, f.nudPage.Value)
 
+        f.NextPageToolStripMenuItem.PerformClick()
         f.CloseToolMenuItem.PerformClick()
         Assert.Null(f.picShow.Image)
         Assert.False(f.PrintToolStripMenuItem.Enabled Or f.InfoToolStripMenuItem.Enabled Or f.ViewToolStripMenuItem.Enabled Or f.CloseToolMenuItem.Enabled)

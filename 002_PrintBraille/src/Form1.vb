@@ -305,6 +305,7 @@ Public Class Form1
 
     Private Sub nudPage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPage.ValueChanged
         updateChangePageBitmap()
+        updateScrollBar()
         ShowSubPage()
     End Sub
 
@@ -507,10 +508,10 @@ Public Class Form1
         setTopTab()
         pImage = Nothing
         picShow.Image = Nothing
-        hscPage.Value = 1
-        vscPage.Value = 1
         hscPage.Maximum = 1
         vscPage.Maximum = 1
+        hscPage.Value = 1
+        vscPage.Value = 1
         PrintToolStripMenuItem.Enabled = False
         InfoToolStripMenuItem.Enabled = False
         ViewToolStripMenuItem.Enabled = False
