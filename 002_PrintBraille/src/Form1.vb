@@ -43,10 +43,9 @@ Public Class Form1
         type = LCase(Trim(type))
         If type = "pbf" Then
             Dim index As Integer
-            Dim temp_string As String = ""
-            Dim iv As String = "BRAILLE-1"
-            Dim pass As String = "@1B2c3D4e5F6g7H8"
-            Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(iv, pass)
+            Dim passPhrase As String = "BRAILLE-1"
+            Dim initVector As String = "@1B2c3D4e5F6g7H8"
+            Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(passPhrase, initVector)
             ss = enc1.Decrypt(ss) 'Decrypt here ss
 
             index = InStr(ss, "</HEADER>")    'Extract information string
@@ -153,10 +152,9 @@ Public Class Form1
                 out += "<LIMIT>" + curPrint.ToString + "," + maxPrint.ToString + "</LIMIT>" & vbCrLf
                 'Add Content
                 out += ss
-                Dim curPage As String = ""
-                Dim iv As String = "BRAILLE-1"
-                Dim pass As String = "@1B2c3D4e5F6g7H8"
-                Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(iv, pass)
+                Dim passPhrase As String = "BRAILLE-1"
+                Dim initVector As String = "@1B2c3D4e5F6g7H8"
+                Dim enc1 As Module1.RijndaelEnhanced = New Module1.RijndaelEnhanced(passPhrase, initVector)
                 out = enc1.Encrypt(out) 'Input string
                 ExtractMol.SaveTextToFile(out, filename, "") 'Save encrypt pbf
             End If
