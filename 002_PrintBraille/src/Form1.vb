@@ -194,15 +194,11 @@ Public Class Form1
             For i = 0 To lines(j).Length - 1 Step 1
                 Dim line As String = lines(j)
                 If BrialleToolStripMenuItem.Checked = True Then
-                    Dim bc(0) As FontMol.BChar
-                    bc(0) = FontMol.CharToBChar(line.Chars(i))
-                    Using cell As Bitmap = FontMol.getCharBitmap(bc(0), charwidth, charheight, 0)
+                    Using cell As Bitmap = FontMol.getCharBitmap(FontMol.CharToBChar(line.Chars(i)), charwidth, charheight, FontMol.BRAILLE)
                         g.DrawImage(cell, i * charwidth, j * charheight)
                     End Using
                 ElseIf SimBrailleCtrlSToolStripMenuItem.Checked = True Then
-                    Dim bc(0) As FontMol.BChar
-                    bc(0) = FontMol.CharToBChar(line.Chars(i))
-                    Using cell As Bitmap = FontMol.getCharBitmap(bc(0), charwidth, charheight, 1)
+                    Using cell As Bitmap = FontMol.getCharBitmap(FontMol.CharToBChar(line.Chars(i)), charwidth, charheight, FontMol.SIMBRAILLE)
                         g.DrawImage(cell, i * charwidth, j * charheight)
                     End Using
                 Else
