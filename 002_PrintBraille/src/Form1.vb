@@ -170,7 +170,7 @@ Public Class Form1
         pImage = genPageBitmap(sx, nudPage.Value, trbSize.Value)
     End Sub
 
-    Private Function genPageBitmap(ByVal ss() As String, ByVal num As String, ByVal charwidth As Integer) As Bitmap
+    Private Function genPageBitmap(ByVal ss() As String, ByVal num As Integer, ByVal charwidth As Integer) As Bitmap
         If ss Is Nothing Then
             Return Nothing
         End If
