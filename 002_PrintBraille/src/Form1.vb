@@ -269,7 +269,7 @@ Public Class Form1
     End Function
 
     Function CropImage(ByVal Im As Bitmap, ByVal StartX As Long, ByVal StartY As Long, ByVal nWidth As Long, ByVal nHeight As Long) As Bitmap
-        Dim Cropped As Bitmap = New Bitmap(CType(Im, Image))
+        Dim Cropped As Bitmap = New Bitmap(Im)
         Dim g As Graphics
         Dim sourceRectangle As New Rectangle(CInt(StartX), CInt(StartY), CInt(nWidth), CInt(nHeight))
         Dim destinationRectangle As Rectangle
@@ -322,12 +322,6 @@ Public Class Form1
         If pImage Is Nothing Then
             Exit Sub
         End If
-        Dim StartX As Integer = (hscPage.Value - 1) * (trbSize.Value / FontStep)
-        Dim StartY As Integer = (vscPage.Value - 1) * (trbSize.Value / FontStep)
-
-        If StartX <= 0 Then StartX = 0
-        If StartY <= 0 Then StartY = 0
-
         Dim img As Bitmap = CropImage(pImage, hscPage.Value * trbSize.Value, vscPage.Value * trbSize.Value * FontRatio, picShow.Width, picShow.Height)
         Dim shown As Image = picShow.Image
         picShow.Image = img
