@@ -54,13 +54,11 @@ Module FontMol
             Case "("c
                 BX.m11 = True
                 BX.m21 = True
-                BX.m21 = True
                 BX.m22 = True
                 BX.m31 = True
                 BX.m32 = True
             Case ")"c
                 BX.m12 = True
-                BX.m21 = True
                 BX.m21 = True
                 BX.m22 = True
                 BX.m31 = True
@@ -291,11 +289,7 @@ Module FontMol
     ''' </summary>
     Function getCharNormal(ByVal CX As String, ByVal w As Integer, ByVal h As Integer) As Bitmap
 
-        ' Floor(w * 1) is just w, so B0 has the same size as the bitmap that is returned.
-        Dim Width As Integer = System.Math.Floor(w * 1)
-        Dim Height As Integer = System.Math.Floor(h * 1)
-
-        Dim B0 As New Bitmap(Width, Height)
+        Dim B0 As New Bitmap(w, h)
         Dim G As Graphics = Graphics.FromImage(B0)
 
         G.Clear(Color.White)
@@ -331,18 +325,15 @@ Module FontMol
     ''' Bitmap rejects a zero or negative size.
     ''' </summary>
     Function getCharBitmap(ByVal BX As BChar, ByVal w As Integer, ByVal h As Integer, ByVal FontType As Integer) As Bitmap
-        Dim Width As Integer = System.Math.Floor(w * 1)
-        Dim Height As Integer = System.Math.Floor(h * 1)
-
-        Dim B0 As New Bitmap(Width, Height)
+        Dim B0 As New Bitmap(w, h)
 
         Dim G As Graphics = Graphics.FromImage(B0)
         G.Clear(Color.White)
 
         ' step1 is the column pitch (half the width) and step2 is the row pitch (a third of the
         ' height).
-        Dim step1 As Integer = System.Math.Floor(Width / 2)
-        Dim step2 As Integer = System.Math.Floor(Height / 3)
+        Dim step1 As Integer = System.Math.Floor(w / 2)
+        Dim step2 As Integer = System.Math.Floor(h / 3)
 
         Dim W1, W2, H1, H2, H3, HG, WG As Integer
 
