@@ -335,7 +335,7 @@ Module FontMol
         Dim step1 As Integer = System.Math.Floor(w / 2)
         Dim step2 As Integer = System.Math.Floor(h / 3)
 
-        Dim W1, W2, H1, H2, H3, HG, WG As Integer
+        Dim W1, W2, H1, H2, H3, DotWidth, DotHeight As Integer
 
         Dim P As Rectangle
 
@@ -345,81 +345,81 @@ Module FontMol
         W1 = 0.05 * step1
         W2 = step1 + W1
 
-        ' HG is used as the dot width and WG as the dot height. WG comes from the row pitch, so
-        ' the dots are only round when w:h is 2:3. In the example both are 20.
-        HG = 0.4 * step1
+        ' DotHeight comes from the row pitch, so the dots are only round when w:h is 2:3. In the
+        ' example both are 20.
+        DotWidth = 0.4 * step1
 
         H1 = 0.05 * step2
         H2 = step2 + H1
         H3 = (step2 * 2) + H1
 
-        WG = 0.4 * step2
-        Dim WX1 As Integer = System.Math.Floor(HG / 2)
-        Dim WX2 As Integer = System.Math.Floor(WG / 2)
+        DotHeight = 0.4 * step2
+        Dim WX1 As Integer = System.Math.Floor(DotWidth / 2)
+        Dim WX2 As Integer = System.Math.Floor(DotHeight / 2)
         ' The mark is kept at least 2 pixels across, so very small cells still show the empty
         ' positions.
         If WX1 <= 2 Then WX1 = 2
         If WX2 <= 2 Then WX2 = 2
 
         If BX.m11 Then
-            P = New Rectangle(W1, H1, HG, WG)
+            P = New Rectangle(W1, H1, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
                 ' The empty mark's left edge sits at the dot's horizontal middle and its top a
                 ' third of the way down. In the example the mark is at (12,9), size 10x10, while
                 ' the dot is at (2,2), size 20x20.
-                P = New Rectangle(W1 + (HG / 2), H1 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W1 + (DotWidth / 2), H1 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
 
         If BX.m12 Then
-            P = New Rectangle(W2, H1, HG, WG)
+            P = New Rectangle(W2, H1, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
-                P = New Rectangle(W2 + (HG / 2), H1 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W2 + (DotWidth / 2), H1 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
 
         If BX.m21 Then
-            P = New Rectangle(W1, H2, HG, WG)
+            P = New Rectangle(W1, H2, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
-                P = New Rectangle(W1 + (HG / 2), H2 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W1 + (DotWidth / 2), H2 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
 
         If BX.m22 Then
-            P = New Rectangle(W2, H2, HG, WG)
+            P = New Rectangle(W2, H2, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
-                P = New Rectangle(W2 + (HG / 2), H2 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W2 + (DotWidth / 2), H2 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
 
         If BX.m31 Then
-            P = New Rectangle(W1, H3, HG, WG)
+            P = New Rectangle(W1, H3, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
-                P = New Rectangle(W1 + (HG / 2), H3 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W1 + (DotWidth / 2), H3 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
 
         If BX.m32 Then
-            P = New Rectangle(W2, H3, HG, WG)
+            P = New Rectangle(W2, H3, DotWidth, DotHeight)
             G.FillEllipse(Brushes.Black, P)
         Else
             If FontType = SIMBRAILLE Then
-                P = New Rectangle(W2 + (HG / 2), H3 + (WG / 3), WX1, WX2)
+                P = New Rectangle(W2 + (DotWidth / 2), H3 + (DotHeight / 3), WX1, WX2)
                 G.FillEllipse(Brushes.Black, P)
             End If
         End If
