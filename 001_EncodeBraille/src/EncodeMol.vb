@@ -43,9 +43,9 @@ Module EncodeMol
     Function SaveTextToFile(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Try
-            Using objReader As New StreamWriter(FullPath)
-                objReader.Write(strData)
-                objReader.Close()
+            Using objWriter As New StreamWriter(FullPath)
+                objWriter.Write(strData)
+                objWriter.Close()
             End Using
             bAns = True
         Catch ex As Exception

@@ -70,14 +70,14 @@ Module ExtractMol
                                     Optional ByVal ErrInfo As String = "") As Boolean
 
         Dim bAns As Boolean = False
-        Dim objReader As StreamWriter = Nothing
+        Dim objWriter As StreamWriter = Nothing
 
         Try
 
-            objReader = New StreamWriter(FullPath)
-            objReader.Write(strData)
+            objWriter = New StreamWriter(FullPath)
+            objWriter.Write(strData)
 
-            objReader.Close()
+            objWriter.Close()
 
             bAns = True
 
@@ -85,7 +85,7 @@ Module ExtractMol
             ' Every failure surfaces as this exception, so the function never returns False.
             Throw New Exception("Cannot Save File")
         Finally
-            If objReader IsNot Nothing Then objReader.Dispose()
+            If objWriter IsNot Nothing Then objWriter.Dispose()
         End Try
 
         Return bAns
