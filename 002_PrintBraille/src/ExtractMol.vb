@@ -47,11 +47,8 @@ Module ExtractMol
     Function DividePage(ByVal s As String) As String()
 
 
-        Dim tIn As String = s
-
-
         ' N form feeds give N+1 pages, and a trailing form feed adds an empty last page.
-        Dim sPages As String() = tIn.Split(Chr(12))
+        Dim sPages As String() = s.Split(Chr(12))
 
         For i = 1 To sPages.Length - 1
 
